@@ -201,7 +201,7 @@ Public Class clsShopJobLines
     ''' The getter reports presence only. The setter uses Hashtable.Add, so the key must not already
     ''' be present.
     ''' </summary>
-    Default Public Property IsArticleInUse(ByVal key As String) As Boolean
+    Public Property IsArticleInUse(ByVal key As String) As Boolean
         Get
 
             Return m_colArticles.Contains(key)

@@ -143,7 +143,7 @@ Public Class clsShopJobs
         Next
     End Function
 
-    Default Public Property IsShopperInUse(ByVal key As String) As Boolean
+    Public Property IsShopperInUse(ByVal key As String) As Boolean
         Get
             ' Only key presence is tested, not the stored value. The setter uses Hashtable.Add,
             ' which throws when the key already exists.

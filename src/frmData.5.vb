@@ -159,9 +159,9 @@ Partial Public Class frmData
                 objArticle.Article = txtArticle.Text
                 objArticle.Price = 0 + CDbl(txtPrice.Text)
                 ' Item turns the chosen name into the ID that is stored on the article.
-                objArticle.ShopID = m_objShops.Item(cbxShop.Text)
-                objArticle.TypeID = m_objTypes.Item(cbxType.Text)
-                objArticle.UnitID = m_objUnits.Item(cbxUnit.Text)
+                objArticle.ShopID = m_objShops.ID4Widget(cbxShop.Text)
+                objArticle.TypeID = m_objTypes.ID4Widget(cbxType.Text)
+                objArticle.UnitID = m_objUnits.ID4Widget(cbxUnit.Text)
 
                 m_objArticles.AddArticle(objArticle)
                 txtArticle.Text = ""
@@ -209,7 +209,7 @@ Partial Public Class frmData
             txtPrice.Text = Format(objArticle.Price, "#,##0.00")
             txtArticle.Focus()
             ' An article that appears on any job line cannot be deleted, so its button stays off.
-            If Not (Me.m_objJobLines.ArticleInJob(txtArticle.Text)) Then
+            If Not (Me.m_objJobLines.IsArticleInUse(txtArticle.Text)) Then
                 ActivateButton("Article")
             Else
                 ActivateButton("")
@@ -241,7 +241,7 @@ Partial Public Class frmData
             txtType.Text = lbxTypes.Items(lbxTypes.SelectedIndex)
             ' A type can be deleted only if no article uses it and its name is not blank. VB's And
             ' still calls Item for a blank name.
-            If Not (m_objArticles.IsTypeInUse(m_objTypes.Item(txtType.Text))) And Len(Trim(txtType.Text)) > 0 Then
+            If Not (m_objArticles.IsTypeInUse(m_objTypes.ID4Widget(txtType.Text))) And Len(Trim(txtType.Text)) > 0 Then
                 ActivateButton("Type")
             Else
                 ActivateButton("")
@@ -253,7 +253,7 @@ Partial Public Class frmData
     Private Sub lbxUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxUnits.SelectedIndexChanged
         Try
             txtUnit.Text = lbxUnits.Items(lbxUnits.SelectedIndex)
-            If Not (m_objArticles.IsUnitInUse(m_objUnits.Item(txtUnit.Text))) And Len(Trim(txtUnit.Text)) > 0 Then
+            If Not (m_objArticles.IsUnitInUse(m_objUnits.ID4Widget(txtUnit.Text))) And Len(Trim(txtUnit.Text)) > 0 Then
                 ActivateButton("Unit")
             Else
                 ActivateButton("")
@@ -265,7 +265,7 @@ Partial Public Class frmData
     Private Sub lbxStores_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxStores.SelectedIndexChanged
         Try
             txtStore.Text = lbxStores.Items(lbxStores.SelectedIndex)
-            If Not (m_objArticles.IsShopInUse(m_objShops.Item(txtStore.Text))) And Len(Trim(txtStore.Text)) > 0 Then
+            If Not (m_objArticles.IsShopInUse(m_objShops.ID4Widget(txtStore.Text))) And Len(Trim(txtStore.Text)) > 0 Then
                 ActivateButton("Store")
             Else
                 ActivateButton("")
@@ -279,7 +279,7 @@ Partial Public Class frmData
             txtShopper.Text = lbxShoppers.Items(lbxShoppers.SelectedIndex)
             ' Shoppers are checked against shop jobs, not articles, because only job headers refer
             ' to a shopper.
-            If Not (m_objShopJobs.IsShopperInUse(m_objShoppers.Item(txtShopper.Text))) And Len(Trim(txtShopper.Text)) > 0 Then
+            If Not (m_objShopJobs.IsShopperInUse(m_objShoppers.ID4Widget(txtShopper.Text))) And Len(Trim(txtShopper.Text)) > 0 Then
                 ActivateButton("Shopper")
             Else
                 ActivateButton("")
