@@ -152,14 +152,14 @@ Public Class clsArticles
     End Function
 
     ''' <summary>
-    ''' The setter adds the key, and Hashtable.Add throws if the key is already present.
+    ''' The setter adds the key, or sets it again when it is already present.
     ''' </summary>
     Property IsUnitInUse(ByVal key As String) As Boolean
         Get
             Return m_colUnits.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colUnits.Add(key, Value)
+            m_colUnits(key) = Value
         End Set
     End Property
 
@@ -171,7 +171,7 @@ Public Class clsArticles
             Return m_colTypes.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colTypes.Add(key, True)
+            m_colTypes(key) = True
         End Set
     End Property
 
@@ -180,7 +180,7 @@ Public Class clsArticles
             Return m_colShops.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colShops.Add(key, Value)
+            m_colShops(key) = Value
         End Set
     End Property
 

@@ -41,6 +41,27 @@ Partial Public Class frmData
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Whether closed by Exit or by the close box, the form writes what it changed. Save leaves the
+    ''' flags set, so each collection is loaded again.
+    ''' </summary>
+    Private Sub frmData_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        m_objUnits.Save()
+        m_objUnits.Load()
+        m_objTypes.Save()
+        m_objTypes.Load()
+        m_objShops.Save()
+        m_objShops.Load()
+        m_objShoppers.Save()
+        m_objShoppers.Load()
+        m_objArticles.Save()
+        m_objArticles.Load()
+        m_objShopJobs.Save()
+        m_objShopJobs.Load("Job")
+        m_objJobLines.Save()
+        m_objJobLines.Load("Article")
+    End Sub
+
     Private Sub btnMiniArtType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiniArtType.Click
         ' Panels are shown at 20,20. They are hidden by moving them to Left 5000 as well as
         ' clearing Visible, so every path that opens a panel must set Left and Top back.

@@ -4,6 +4,14 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public MustInherit Class Fresh
+    Implements IDisposable
+
+    Protected m_objUnits, m_objTypes, m_objShops, m_objShoppers As clsWidgets
+    Protected m_objArticles As clsArticles
+    Protected m_objShopJobs As clsShopJobs
+    Protected m_objJobLines As clsShopJobLines
+    Protected m_frmData As frmData
+
     Protected Sub New()
         Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "sbtest-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(strFolder)
@@ -15,4 +23,34 @@ Public MustInherit Class Fresh
         Widgets = New clsWidgets(strTable)
         Widgets.Load()
     End Function
+
+    ''' <summary>
+    ''' Loads the collections as frmMain does and opens the data form on a panel, as Manager does.
+    ''' </summary>
+    Protected Function OpenData(ByVal strPanel As String, Optional ByVal flgManager As Boolean = True) As frmData
+        m_objUnits = Widgets("tblUnits")
+        m_objTypes = Widgets("tblTypes")
+        m_objShops = Widgets("tblShops")
+        m_objShoppers = Widgets("tblShoppers")
+        m_objArticles = New clsArticles
+        m_objArticles.Load()
+        m_objShopJobs = New clsShopJobs
+        m_objShopJobs.Load("Job")
+        m_objJobLines = New clsShopJobLines
+        m_objJobLines.Load("Article")
+        m_frmData = New frmData
+        m_frmData.Component(m_objUnits, m_objTypes, m_objShops, m_objShoppers, m_objArticles, m_objShopJobs, m_objJobLines)
+        m_frmData.StartManager(flgManager)
+        m_frmData.ShowPanel(strPanel)
+        m_frmData.Show()
+        Return m_frmData
+    End Function
+
+    Protected Shared Function Texts(ByVal colItems As IEnumerable) As String()
+        Return colItems.Cast(Of Object).Select(Function(o) If(TypeOf o Is ListViewItem, CType(o, ListViewItem).Text, CStr(o))).ToArray()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If m_frmData IsNot Nothing Then m_frmData.Dispose()
+    End Sub
 End Class
