@@ -54,6 +54,13 @@ Public Class clsShopJobLines
                     cmdGetData.CommandText = "SELECT * " & _
                         "FROM tblShopLine " & _
                         "ORDER BY splIsDone"
+                Case "Store"
+                    ' A line's store is the store of its article.
+                    cmdGetData.CommandText = "SELECT tblShopLine.* " & _
+                        "FROM tblShopLine " & _
+                        "LEFT JOIN tblArticle ON tblArticle.artArticle = tblShopLine.splArtID " & _
+                        "LEFT JOIN tblShops ON tblShops.lngID = tblArticle.artShopID " & _
+                        "ORDER BY tblShops.strWidget, splArtID"
                 Case Else
                     cmdGetData.CommandText = "SELECT * " & _
                         "FROM tblShopLine " & _

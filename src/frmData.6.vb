@@ -399,6 +399,30 @@ Partial Public Class frmData
         End Try
     End Sub
 
+    Private Sub btnAddCreate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddCreate.Click
+        ' A list is matched by its name: a new name adds a list, a known one gets the shopper and
+        ' date typed here.
+        Dim objShopJob As New clsShopJob
+
+        Try
+            If Len(txtShopJob.Text) > 0 Then
+                objShopJob.ShopJob = txtShopJob.Text
+                objShopJob.ShopperID = m_objShoppers.ID4Widget(cbxShoppers.Text)
+                objShopJob.TimeStamp = CDate(txtDateTime.Text)
+                m_objShopJobs.AddShopJob(objShopJob)
+                PopulateShopJobBox()
+            End If
+
+            txtShopJob.Text = ""
+            cbxShoppers.Text = ""
+            txtDateTime.Text = ""
+            txtShopJob.Focus()
+            m_objShopJobs.RefreshInUse()
+
+        Catch objException As Exception
+        End Try
+    End Sub
+
     Private Sub cbxJobList_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxJobList.SelectedIndexChanged
         Dim intFind As Integer
         Dim objLine As ListViewItem

@@ -291,14 +291,17 @@ Partial Public Class frmData
     End Sub
 
     Public Sub fillstoresortcollection()
-        ' Shops are saved and reloaded first so that newly added stores have their database IDs.
+        ' Shops and articles are saved and reloaded first, so that the store sort finds new stores
+        ' and articles in the database.
         m_objShops.Save()
         m_objShops.Load()
+        m_objArticles.Save()
+        m_objArticles.Load()
 
         Dim nIndex As Integer
         Dim col As Collection
         col = m_objJobLines.StoreSortCollection
-        For nIndex = 0 To m_objShopJobs.Count - 1
+        For nIndex = 0 To m_objJobLines.Count - 1
             col.Add(m_objJobLines.Item(nIndex).ID)
         Next
     End Sub
@@ -319,6 +322,27 @@ Partial Public Class frmData
         Me.pnlMiniShopper.Top = 20
         Me.pnlMiniShopper.Visible = True
         Me.txtMiniShopper.Focus()
+    End Sub
+
+    Private Sub btnAddArt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddArt.Click
+        Try
+
+            Dim objLine As New clsShopJobLine
+
+            ' With no article selected, Items(-1) throws and the exception is swallowed, so
+            ' nothing is added.
+            objLine.Article = lbxArtEdit.Items(lbxArtEdit.SelectedIndex)
+            objLine.Job = Me.cbxJobList.Text
+            objLine.Quantity = 1
+            ' As with the quantity arrows, the stored price is the one rounded to two decimals.
+            objLine.Price = 0.0# + CDbl(Format(m_objArticles(objLine.Article), "#,##0.00"))
+
+            m_objJobLines.AddJobLine(objLine)
+            ' An article on a list can no longer be deleted.
+            m_objJobLines.RefreshInUse()
+
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub btnDelArt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelArt.Click

@@ -50,6 +50,52 @@ Public MustInherit Class Fresh
         Return colItems.Cast(Of Object).Select(Function(o) If(TypeOf o Is ListViewItem, CType(o, ListViewItem).Text, CStr(o))).ToArray()
     End Function
 
+    Protected Shared Sub AddArticle(ByVal frm As frmData, ByVal strArticle As String, ByVal strPrice As String, _
+                           ByVal strShop As String, ByVal strType As String, ByVal strUnit As String)
+        frm.ShowPanel("Article")
+        frm.txtArticle.Text = strArticle
+        frm.txtPrice.Text = strPrice
+        frm.cbxShop.Text = strShop
+        frm.cbxType.Text = strType
+        frm.cbxUnit.Text = strUnit
+        frm.btnAdd.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Saves articles ("name:price:shopID") and lists ("name:shopperID:date") straight to the
+    ''' database, for a form opened after it.
+    ''' </summary>
+    Protected Shared Sub Seed(ByVal astrArticles As String(), ByVal astrJobs As String())
+        Dim objArticles As New clsArticles
+        For Each strArticle As String In astrArticles
+            Dim astr As String() = strArticle.Split(":"c)
+            Dim objArticle As New clsArticle
+            objArticle.Article = astr(0)
+            objArticle.Price = Double.Parse(astr(1), Globalization.CultureInfo.InvariantCulture)
+            objArticle.ShopID = CLng(astr(2))
+            objArticles.AddArticle(objArticle)
+        Next
+        objArticles.Save()
+        Dim objJobs As New clsShopJobs
+        For Each strJob As String In astrJobs
+            Dim astr As String() = strJob.Split(":"c)
+            Dim objJob As New clsShopJob
+            objJob.ShopJob = astr(0)
+            objJob.ShopperID = CLng(astr(1))
+            objJob.TimeStamp = Date.Parse(astr(2), Globalization.CultureInfo.InvariantCulture)
+            objJobs.AddShopJob(objJob)
+        Next
+        objJobs.Save()
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event through its protected On method, as a click or a column click does.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal ctl As Control, ByVal strOn As String, ByVal e As EventArgs)
+        ctl.GetType().GetMethod(strOn, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, _
+                                Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If m_frmData IsNot Nothing Then m_frmData.Dispose()
     End Sub

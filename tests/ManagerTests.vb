@@ -1,17 +1,6 @@
 Public Class ManagerTests
     Inherits Fresh
 
-    Private Sub AddArticle(ByVal frm As frmData, ByVal strArticle As String, ByVal strPrice As String, _
-                           ByVal strShop As String, ByVal strType As String, ByVal strUnit As String)
-        frm.ShowPanel("Article")
-        frm.txtArticle.Text = strArticle
-        frm.txtPrice.Text = strPrice
-        frm.cbxShop.Text = strShop
-        frm.cbxType.Text = strType
-        frm.cbxUnit.Text = strUnit
-        frm.btnAdd.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub LookupPanelAddsAndDeletesEverywhere()
         Dim frm As frmData = OpenData("Stores")
