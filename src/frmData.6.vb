@@ -568,7 +568,6 @@ Partial Public Class frmData
             For intFind = 0 To m_objJobLines.Count - 1
                 If cbxShoppingSelect.Text = m_objJobLines(intFind).Job And Not m_objJobLines(intFind).IsDeleted Then
                     objLine = New ListViewItem(m_objJobLines(intFind).Article)
-                    lvwShoppingList.Items.Add(objLine)
                     objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Quantity, "#,##0.00"))
                     objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Price, "#,##0.00"))
                     objLine.SubItems.Add(m_objShops.Widget4ID(m_objArticles.Object4Article(m_objJobLines(intFind).Article).ShopID))
@@ -580,6 +579,9 @@ Partial Public Class frmData
                     Else
                         objLine.SubItems.Add("0")
                     End If
+                    ' Added only once its check mark is set, so that lvwShoppingList_ItemCheck
+                    ' does not count a done line a second time.
+                    lvwShoppingList.Items.Add(objLine)
                     m_dblTotalPrx += m_objJobLines(intFind).Price
                     m_dblTotalQty += m_objJobLines(intFind).Quantity
                 End If

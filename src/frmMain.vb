@@ -105,7 +105,7 @@ Public Class frmMain
         m_frmData.ShowDialog()
     End Sub
 
-    Private Sub btnShopping_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShopping.Click
+    Private Sub btnShopping_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShopping.Click, mnuDataDoshop.Click
         m_frmData.Component(g_objUnits, g_objTypes, g_objShops, g_objShoppers, g_objArticles, g_objShopJobs, g_objJobLines)
         m_frmData.StartManager(False)
         m_frmData.ShowPanel("Shopping")

@@ -1,0 +1,61 @@
+Public Class GoShoppingTests
+    Inherits Fresh
+
+    ''' <summary>
+    ''' The example of UpdateShoppingLists: done lines of 2 at 3.00 and 1 at 1.50, an open line of
+    ''' 4 at 2.00.
+    ''' </summary>
+    Private Shared Sub SeedExample()
+        Seed({"BEANS:1.50:2", "MILK:1.50:2", "RICE:0.50:2"}, {"WEEKEND:2:12/19/2026"})
+        Dim objLines As New clsShopJobLines
+        For Each strLine As String In {"BEANS:2:3:1", "MILK:1:1.5:1", "RICE:4:2:0"}
+            Dim astr As String() = strLine.Split(":"c)
+            Dim objLine As New clsShopJobLine
+            objLine.Job = "WEEKEND"
+            objLine.Article = astr(0)
+            objLine.Quantity = CDbl(astr(1))
+            objLine.Price = Double.Parse(astr(2), Globalization.CultureInfo.InvariantCulture)
+            objLine.IsDone = astr(3) = "1"
+            objLines.AddJobLine(objLine)
+        Next
+        objLines.Save()
+    End Sub
+
+    Private Shared Function Figures(ByVal frm As frmData) As String()
+        Return {frm.txtQTY.Text, frm.txtPRX.Text, frm.txtQtyTotal.Text, frm.txtPrxTotal.Text}
+    End Function
+
+    <Fact>
+    Public Sub CheckMarksMoveTheRunningFigures()
+        SeedExample()
+        Dim frm As frmData = OpenData("Shopping", False)
+        frm.cbxShoppingSelect.SelectedItem = "WEEKEND"
+        Assert.Equal({True, True, False}, frm.lvwShoppingList.Items.Cast(Of ListViewItem).Select(Function(i) i.Checked).ToArray())
+        Assert.Equal({"3.00", "4.50", "7.00", "6.50"}, Figures(frm))
+        frm.lvwShoppingList.Items(2).Checked = True
+        Assert.Equal({"7.00", "6.50", "7.00", "6.50"}, Figures(frm))
+        Assert.Equal("1", frm.lvwShoppingList.Items(2).SubItems(4).Text)
+        frm.lvwShoppingList.Items(2).Checked = False
+        Assert.Equal({"3.00", "4.50", "7.00", "6.50"}, Figures(frm))
+        Assert.Equal("0", frm.lvwShoppingList.Items(2).SubItems(4).Text)
+    End Sub
+
+    <Fact>
+    Public Sub DoShoppingMenuOpensTheShoppingPanel()
+        Dim frm As New frmMain
+        frm.Show()
+        Dim frmData As frmData = CType(GetType(frmMain).GetField("m_frmData", Reflection.BindingFlags.NonPublic Or _
+                                           Reflection.BindingFlags.Instance).GetValue(frm), frmData)
+        Dim flgShopping As Boolean = False
+        Dim tmr As New Timer With {.Interval = 300}
+        AddHandler tmr.Tick, Sub()
+                                 tmr.Stop()
+                                 flgShopping = frmData.pnlShopping.Visible And Not frmData.pnlCreate.Visible
+                                 frmData.Close()
+                             End Sub
+        tmr.Start()
+        frm.mnuDataDoshop.PerformClick()
+        frm.Dispose()
+        Assert.True(flgShopping)
+    End Sub
+End Class
