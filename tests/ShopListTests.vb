@@ -61,6 +61,23 @@ Public Class ShopListTests
     End Sub
 
     <Fact>
+    Public Sub NewShopListPanelSavesTheList()
+        Dim frm As frmData = OpenData("Edit")
+        frm.btnMiniAddJob.PerformClick()
+        Assert.True(frm.pnlMiniShopList.Visible)
+        frm.txtMiniShopList.Text = "PARTY"
+        frm.cbxMiniShoppers.Text = "LISA GREEN"
+        frm.txtMiniDate.Text = "2026-12-31"
+        frm.txtMiniShopListAdd.PerformClick()
+        Assert.False(frm.pnlMiniShopList.Visible)
+        Assert.Equal("PARTY", frm.cbxJobList.Text)
+        Dim objJobs As New clsShopJobs
+        objJobs.Load()
+        Assert.Equal(4L, objJobs(0).ShopperID)
+        Assert.Equal(New Date(2026, 12, 31), objJobs(0).TimeStamp)
+    End Sub
+
+    <Fact>
     Public Sub QuantityArrowsStopAtOneAndKeepThePriceInStep()
         Seed({"APPLE:1.25:2"}, {"WEEKEND:2:12/19/2026"})
         Dim frm As frmData = OpenEdit("WEEKEND")
