@@ -158,7 +158,7 @@ Partial Public Class frmData
             If Len(txtArticle.Text) > 0 And IsNumeric(txtPrice.Text) Then
                 objArticle.Article = txtArticle.Text
                 objArticle.Price = 0 + CDbl(txtPrice.Text)
-                ' Item turns the chosen name into the ID that is stored on the article.
+                ' ID4Widget turns the chosen name into the ID that is stored on the article.
                 objArticle.ShopID = m_objShops.ID4Widget(cbxShop.Text)
                 objArticle.TypeID = m_objTypes.ID4Widget(cbxType.Text)
                 objArticle.UnitID = m_objUnits.ID4Widget(cbxUnit.Text)
@@ -240,7 +240,7 @@ Partial Public Class frmData
         Try
             txtType.Text = lbxTypes.Items(lbxTypes.SelectedIndex)
             ' A type can be deleted only if no article uses it and its name is not blank. VB's And
-            ' still calls Item for a blank name.
+            ' still calls ID4Widget for a blank name.
             If Not (m_objArticles.IsTypeInUse(m_objTypes.ID4Widget(txtType.Text))) And Len(Trim(txtType.Text)) > 0 Then
                 ActivateButton("Type")
             Else
