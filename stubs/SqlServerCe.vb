@@ -16,16 +16,8 @@ Namespace System.Data.SqlServerCe
         End Sub
 
         Public Sub CreateDatabase()
-            If IO.File.Exists(m_strFile) Then Throw New SqlCeException("Database file already exists: " & m_strFile)
+            If IO.File.Exists(m_strFile) Then Throw New IO.IOException("Database file already exists: " & m_strFile)
             SqliteConnection.CreateFile(m_strFile)
-        End Sub
-    End Class
-
-    Public Class SqlCeException
-        Inherits Exception
-
-        Public Sub New(ByVal strMessage As String)
-            MyBase.New(strMessage)
         End Sub
     End Class
 
@@ -159,7 +151,7 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Function GetDateTime(ByVal i As Integer) As DateTime
-            Return DateCollation.ToDate(m_rdr.GetValue(i))
+            Return DateTime.Parse(Convert.ToString(m_rdr.GetValue(i)), CultureInfo.InvariantCulture)
         End Function
 
         Public Function GetBoolean(ByVal i As Integer) As Boolean
@@ -174,11 +166,6 @@ Namespace System.Data.SqlServerCe
     Friend Class DateCollation
         Inherits SqliteFunction
         Friend Const NAME As String = "SQLCEDATE"
-
-        Friend Shared Function ToDate(ByVal objValue As Object) As DateTime
-            If TypeOf objValue Is DateTime Then Return CType(objValue, DateTime)
-            Return DateTime.Parse(Convert.ToString(objValue), CultureInfo.InvariantCulture)
-        End Function
 
         Public Overrides Function Compare(ByVal param1 As String, ByVal param2 As String) As Integer
             Dim dat1, dat2 As DateTime

@@ -47,7 +47,8 @@ Public MustInherit Class Fresh
     End Function
 
     Protected Shared Function Texts(ByVal colItems As IEnumerable) As String()
-        Return colItems.Cast(Of Object).Select(Function(o) If(TypeOf o Is ListViewItem, CType(o, ListViewItem).Text, CStr(o))).ToArray()
+        Return colItems.Cast(Of Object).Select(Function(o) If(TypeOf o Is ListViewItem, CType(o, ListViewItem).Text, _
+            If(TypeOf o Is ListViewItem.ListViewSubItem, CType(o, ListViewItem.ListViewSubItem).Text, CStr(o)))).ToArray()
     End Function
 
     Protected Shared Sub AddArticle(ByVal frm As frmData, ByVal strArticle As String, ByVal strPrice As String, _

@@ -25,7 +25,7 @@ Public Class ShopListTests
     Public Sub CreatePanelAddsAListAndItsShopperIsInUse()
         Dim frm As frmData = CreateList("WEEKEND", "MARY SMITH", New Date(2026, 12, 19))
         Dim lvi As ListViewItem = frm.lvwJobList.Items(0)
-        Assert.Equal({"WEEKEND", "MARY SMITH", CStr(New Date(2026, 12, 19))}, Texts(lvi.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text)).Take(3).ToArray())
+        Assert.Equal({"WEEKEND", "MARY SMITH", CStr(New Date(2026, 12, 19))}, Texts(lvi.SubItems).Take(3).ToArray())
         Assert.Contains("WEEKEND", Texts(frm.cbxJobList.Items))
         Assert.Contains("WEEKEND", Texts(frm.cbxShoppingSelect.Items))
         frm.ShowPanel("Shoppers")
@@ -50,11 +50,11 @@ Public Class ShopListTests
     End Sub
 
     <Fact>
-    public Sub EditPanelAddsALineAndItsArticleIsInUse()
+    Public Sub EditPanelAddsALineAndItsArticleIsInUse()
         Seed({"APPLE:1.25:2"}, {"WEEKEND:2:12/19/2026"})
         Dim frm As frmData = OpenEdit("WEEKEND")
         AddLine(frm, "APPLE")
-        Assert.Equal({"APPLE", "1.00", "1.25", "K-MART", "0"}, Texts(frm.lvwShopList.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text)))
+        Assert.Equal({"APPLE", "1.00", "1.25", "K-MART", "0"}, Texts(frm.lvwShopList.Items(0).SubItems))
         frm.ShowPanel("Article")
         frm.lbxArticles.SelectedItem = "APPLE"
         Assert.False(frm.btnDelete.Enabled)
