@@ -140,12 +140,12 @@ Public Class clsArticles
     End Sub
 
     ''' <summary>
-    ''' Truncates to two decimals rather than rounding: 3.456 gives "3.45" and 2.5 gives "2.50".
+    ''' Rounds to two decimals, with a dot whatever the culture: 1.15 gives "1.15" and 2.5 gives "2.50".
     ''' </summary>
     Function MakeUSDouble(ByVal dblVal As Double) As String
 
         If IsNumeric(dblVal) Then
-            Return "" & Int(dblVal) & "." & Format(Int(100 * (dblVal - Int(dblVal))), "00")
+            Return dblVal.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
         Else
             Return Nothing
         End If

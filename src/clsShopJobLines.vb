@@ -191,8 +191,8 @@ Public Class clsShopJobLines
     End Sub
 
     ''' <summary>
-    ''' Formats with a dot and exactly two decimals, dropping further digits without rounding. For
-    ''' example, 3.456 gives "3.45" and 2.5 gives "2.50".
+    ''' Formats with a dot and exactly two decimals, rounded. For example, 6.3 gives "6.30" and a
+    ''' Single's 2.0999999 gives "2.10".
     ''' </summary>
     Function MakeUSDouble(ByVal dblVal As Double) As String
 
@@ -200,7 +200,7 @@ Public Class clsShopJobLines
             Exit Function
         End If
 
-        Return "" & CStr(Int(dblVal)) & "." & Int((dblVal - Int(dblVal)) * 100).ToString("00")
+        Return dblVal.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
 
     End Function
 
