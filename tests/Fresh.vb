@@ -63,10 +63,10 @@ Public MustInherit Class Fresh
     End Sub
 
     ''' <summary>
-    ''' Saves articles ("name:price:shopID") and lists ("name:shopperID:date") straight to the
-    ''' database, for a form opened after it.
+    ''' Saves articles ("name:price:shopID"), lists ("name:shopperID:date") and lines
+    ''' ("list:article:qty:price:done") straight to the database, for a form opened after it.
     ''' </summary>
-    Protected Shared Sub Seed(ByVal astrArticles As String(), ByVal astrJobs As String())
+    Protected Shared Sub Seed(ByVal astrArticles As String(), ByVal astrJobs As String(), Optional ByVal astrLines As String() = Nothing)
         Dim objArticles As New clsArticles
         For Each strArticle As String In astrArticles
             Dim astr As String() = strArticle.Split(":"c)
@@ -87,6 +87,18 @@ Public MustInherit Class Fresh
             objJobs.AddShopJob(objJob)
         Next
         objJobs.Save()
+        Dim objLines As New clsShopJobLines
+        For Each strLine As String In If(astrLines, {})
+            Dim astr As String() = strLine.Split(":"c)
+            Dim objLine As New clsShopJobLine
+            objLine.Job = astr(0)
+            objLine.Article = astr(1)
+            objLine.Quantity = CDbl(astr(2))
+            objLine.Price = Double.Parse(astr(3), Globalization.CultureInfo.InvariantCulture)
+            objLine.IsDone = astr(4) = "1"
+            objLines.AddJobLine(objLine)
+        Next
+        objLines.Save()
     End Sub
 
     ''' <summary>

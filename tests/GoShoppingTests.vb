@@ -6,19 +6,8 @@ Public Class GoShoppingTests
     ''' 4 at 2.00.
     ''' </summary>
     Private Shared Sub SeedExample()
-        Seed({"BEANS:1.50:2", "MILK:1.50:2", "RICE:0.50:2"}, {"WEEKEND:2:12/19/2026"})
-        Dim objLines As New clsShopJobLines
-        For Each strLine As String In {"BEANS:2:3:1", "MILK:1:1.5:1", "RICE:4:2:0"}
-            Dim astr As String() = strLine.Split(":"c)
-            Dim objLine As New clsShopJobLine
-            objLine.Job = "WEEKEND"
-            objLine.Article = astr(0)
-            objLine.Quantity = CDbl(astr(1))
-            objLine.Price = Double.Parse(astr(2), Globalization.CultureInfo.InvariantCulture)
-            objLine.IsDone = astr(3) = "1"
-            objLines.AddJobLine(objLine)
-        Next
-        objLines.Save()
+        Seed({"BEANS:1.50:2", "MILK:1.50:2", "RICE:0.50:2"}, {"WEEKEND:2:12/19/2026"}, _
+             {"WEEKEND:BEANS:2:3:1", "WEEKEND:MILK:1:1.5:1", "WEEKEND:RICE:4:2:0"})
     End Sub
 
     Private Shared Function Figures(ByVal frm As frmData) As String()

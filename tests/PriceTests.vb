@@ -7,17 +7,7 @@ Public Class PriceTests
     ''' </summary>
     <Fact>
     Public Sub PricesKeepTheirCentThroughSaveAndLoad()
-        Seed({"MILK:1.15:2", "BREAD:2.10:2"}, {"WEEKEND:2:12/19/2026"})
-        Dim objLines As New clsShopJobLines
-        For Each strLine As String In {"MILK:6.3", "BREAD:2.1"}
-            Dim objLine As New clsShopJobLine
-            objLine.Job = "WEEKEND"
-            objLine.Article = strLine.Split(":"c)(0)
-            objLine.Quantity = 1
-            objLine.Price = Double.Parse(strLine.Split(":"c)(1), Globalization.CultureInfo.InvariantCulture)
-            objLines.AddJobLine(objLine)
-        Next
-        objLines.Save()
+        Seed({"MILK:1.15:2", "BREAD:2.10:2"}, {"WEEKEND:2:12/19/2026"}, {"WEEKEND:MILK:1:6.3:0", "WEEKEND:BREAD:1:2.1:0"})
         Dim frm As frmData = OpenData("Shopping", False)
         frm.cbxShoppingSelect.SelectedItem = "WEEKEND"
         frm.lvwShoppingList.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "BREAD").Checked = True
@@ -25,7 +15,7 @@ Public Class PriceTests
         Dim objArticles As New clsArticles
         objArticles.Load()
         Assert.Equal("1.15", Format(objArticles("MILK"), "0.00"))
-        objLines = New clsShopJobLines
+        Dim objLines As New clsShopJobLines
         objLines.Load("Article")
         Assert.Equal({"2.10", "6.30"}, objLines.Cast(Of clsShopJobLine).Select(Function(l) Format(l.Price, "0.00")).ToArray())
         Assert.True(objLines(0).IsDone)
