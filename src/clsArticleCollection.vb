@@ -69,11 +69,10 @@ Public Class clsArticleCollection
                     Me.Item(I).ShopID = .ShopID
                     Me.Item(I).TypeID = .TypeID
                     Me.Item(I).UnitID = .UnitID
-                    ' A match flagged deleted is undeleted and updated, and objArticle is then
-                    ' also appended as a new item.
+                    ' A match flagged deleted is undeleted and updated, and shown again as added.
                     If Me.Item(I).IsDeleted Then
                         Me.Item(I).IsDeleted = False
-                        blnFound = False
+                        RaiseEvent ArticleAdded(Me.Item(I))
                     End If
                     Exit For
                 End If

@@ -54,6 +54,7 @@ Public Class clsArticles
                 Loop
             End With
         Catch objException
+            MsgBox(objException.Message, MsgBoxStyle.Critical)
         Finally
             ' The connection is closed even when a query fails, and the list keeps whatever rows
             ' were read before the failure.
@@ -133,6 +134,7 @@ Public Class clsArticles
             Next
 
         Catch objException
+            MsgBox(objException.Message, MsgBoxStyle.Critical)
         Finally
             If SQLConnection.State = ConnectionState.Open Then SQLConnection.Close()
         End Try
@@ -152,26 +154,23 @@ Public Class clsArticles
     End Function
 
     ''' <summary>
-    ''' The setter adds the key, or sets it again when it is already present.
+    ''' True adds the key, or sets it again when it is already present; False removes it.
     ''' </summary>
     Property IsUnitInUse(ByVal key As String) As Boolean
         Get
             Return m_colUnits.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colUnits(key) = Value
+            If Value Then m_colUnits(key) = True Else m_colUnits.Remove(key)
         End Set
     End Property
 
-    ''' <summary>
-    ''' The setter stores True whatever value is passed.
-    ''' </summary>
     Property IsTypeInUse(ByVal key As String) As Boolean
         Get
             Return m_colTypes.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colTypes(key) = True
+            If Value Then m_colTypes(key) = True Else m_colTypes.Remove(key)
         End Set
     End Property
 
@@ -180,7 +179,7 @@ Public Class clsArticles
             Return m_colShops.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colShops(key) = Value
+            If Value Then m_colShops(key) = True Else m_colShops.Remove(key)
         End Set
     End Property
 

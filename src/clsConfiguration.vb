@@ -130,6 +130,7 @@ Public Class clsConfiguration
 
 
         Catch ex As Exception
+            Throw
         Finally
             ' Closes only if Open was reached and succeeded.
             If cnn.State = ConnectionState.Open Then cnn.Close()

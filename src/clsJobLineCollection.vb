@@ -62,8 +62,8 @@ Public Class clsJobLineCollection
                     ' A live match gets price, quantity and done copied and is marked dirty. No
                     ' new line is added and no event is raised.
                     If Item(nIndex).IsDeleted = False Then Exit For
-                    flgUpdate = False
                     Item(nIndex).IsDeleted = False
+                    RaiseEvent JobLineAdded(Item(nIndex))
                     Exit For
                 End If
             Next nIndex

@@ -65,7 +65,7 @@ Public Class clsShopJobCollection
                     ' appended and no event is raised.
                     If Item(nIndex).IsDeleted = False Then Exit For
                     Item(nIndex).IsDeleted = False
-                    flgUpdate = False
+                    RaiseEvent ShopJobAdded(Item(nIndex))
                     Exit For
                 End If
             Next nIndex

@@ -112,6 +112,7 @@ Public Class clsShopJobLines
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cnn.State = ConnectionState.Open Then cnn.Close()
         End Try
@@ -184,6 +185,7 @@ Public Class clsShopJobLines
             Next 'save all shoplines
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cnn.State = ConnectionState.Open Then cnn.Close()
         End Try
@@ -205,8 +207,7 @@ Public Class clsShopJobLines
     End Function
 
     ''' <summary>
-    ''' The getter reports presence only. The setter uses Hashtable.Add, so the key must not already
-    ''' be present.
+    ''' The getter reports presence only. True adds the key, or sets it again; False removes it.
     ''' </summary>
     Public Property IsArticleInUse(ByVal key As String) As Boolean
         Get
@@ -215,7 +216,7 @@ Public Class clsShopJobLines
         End Get
         Set(ByVal Value As Boolean)
 
-            m_colArticles.Add(key, Value)
+            If Value Then m_colArticles(key) = True Else m_colArticles.Remove(key)
         End Set
     End Property
 
@@ -228,7 +229,7 @@ Public Class clsShopJobLines
 
         For nIndex = 0 To Me.Count - 1
             If Not Me.Item(nIndex).IsDeleted Then
-                m_colArticles.Add(Me.Item(nIndex).Article, True)
+                m_colArticles(Me.Item(nIndex).Article) = True
             End If
         Next
     End Sub

@@ -63,6 +63,7 @@ Public Class clsShopJobs
                 End While
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cn.State = ConnectionState.Open Then
                 cn.Close()
@@ -112,6 +113,7 @@ Public Class clsShopJobs
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cn.State = ConnectionState.Open Then
                 cn.Close()
@@ -145,12 +147,12 @@ Public Class clsShopJobs
 
     Public Property IsShopperInUse(ByVal key As String) As Boolean
         Get
-            ' Only key presence is tested, not the stored value. The setter uses Hashtable.Add,
-            ' which throws when the key already exists.
+            ' Only key presence is tested, not the stored value. True adds the key, or sets it
+            ' again; False removes it.
             Return m_colShoppers.Contains(key)
         End Get
         Set(ByVal Value As Boolean)
-            m_colShoppers.Add(key, Value)
+            If Value Then m_colShoppers(key) = True Else m_colShoppers.Remove(key)
         End Set
     End Property
 

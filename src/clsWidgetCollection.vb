@@ -34,7 +34,7 @@ Public Class clsWidgetCollection
 
     ''' <summary>
     ''' Adds a widget unless one with the same name already exists. In that case the match is marked
-    ''' dirty instead, so Save sends an UPDATE.
+    ''' dirty instead, so Save sends an UPDATE; a match flagged deleted is restored and announced.
     ''' </summary>
     Public Sub AddWidget(ByVal objWidget As clsWidget)
 
@@ -49,7 +49,7 @@ Public Class clsWidgetCollection
                 Item(nIndex).Widget = objWidget.Widget
                 If Item(nIndex).IsDeleted = True Then
                     Item(nIndex).IsDeleted = False
-                    flgDuplicate = False
+                    RaiseEvent WidgetAdded(Item(nIndex))
                 End If
                 Exit For
             End If

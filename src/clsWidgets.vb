@@ -28,7 +28,7 @@ Public Class clsWidgets
             cn.Open()
             cm = cn.CreateCommand
             ' The list is cleared before reading, so a failed read leaves it empty or partly
-            ' filled. Errors are swallowed.
+            ' filled, and the error is shown.
             Me.Clear()
             cm.CommandText = "SELECT * FROM " & m_strTableName & " ORDER BY strWidget"
             rs = cm.ExecuteReader
@@ -49,6 +49,7 @@ Public Class clsWidgets
                 End While
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cn.State = ConnectionState.Open Then
                 cn.Close()
@@ -96,6 +97,7 @@ Public Class clsWidgets
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             If cn.State = ConnectionState.Open Then
                 cn.Close()

@@ -6,8 +6,8 @@ Public Class frmMain
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        ' Any exception from the configuration or the table creation is swallowed, so construction
-        ' always completes.
+        ' Any exception from the configuration or the table creation is shown, and construction
+        ' still completes.
         Try
             g_objConfiguration = New clsConfiguration
 
@@ -17,6 +17,7 @@ Public Class frmMain
                 g_objConfiguration.CreateTables()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

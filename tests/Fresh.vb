@@ -109,6 +109,24 @@ Public MustInherit Class Fresh
                                 Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
+    ''' <summary>
+    ''' Runs act, closing each message box that it shows, and returns how many there were.
+    ''' </summary>
+    Protected Shared Function Messages(ByVal act As Action) As Integer
+        Dim nShown As Integer = 0
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray()
+                                     nShown += 1
+                                     frm.Close()
+                                 Next
+                             End Sub
+        tmr.Start()
+        act()
+        tmr.Dispose()
+        Return nShown
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If m_frmData IsNot Nothing Then m_frmData.Dispose()
     End Sub

@@ -13,6 +13,10 @@ Public Class ManagerTests
         frm.btnDeleteStore.PerformClick()
         Assert.DoesNotContain("LIDL", Texts(frm.lbxStores.Items))
         Assert.DoesNotContain("LIDL", Texts(frm.cbxShop.Items))
+        frm.txtStore.Text = "LIDL"
+        frm.btnAddStore.PerformClick()
+        Assert.Single(Texts(frm.lbxStores.Items), "LIDL")
+        Assert.Single(m_objShops.Cast(Of clsWidget).Where(Function(w) w.Widget = "LIDL"))
     End Sub
 
     <Fact>
@@ -28,6 +32,9 @@ Public Class ManagerTests
         frm.btnDelete.PerformClick()
         Assert.DoesNotContain("APPLE", Texts(frm.lbxArticles.Items))
         Assert.DoesNotContain("APPLE", Texts(frm.lbxArtEdit.Items))
+        AddArticle(frm, "APPLE", "2", "K-MART", "FRUITS", "POUND")
+        Assert.Single(Texts(frm.lbxArticles.Items), "APPLE")
+        Assert.Single(m_objArticles.Cast(Of clsArticle).Where(Function(a) a.Article = "APPLE"))
     End Sub
 
     <Fact>

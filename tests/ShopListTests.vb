@@ -41,6 +41,10 @@ Public Class ShopListTests
         Dim frm As frmData = CreateList("WEEKEND", "PETER BROWN", New Date(2026, 12, 24))
         Assert.Equal(1, frm.lvwJobList.Items.Count)
         Assert.Equal("PETER BROWN", frm.lvwJobList.Items(0).SubItems(1).Text)
+        frm.txtShopJob.Text = "WEEKEND"
+        frm.btnDeleteCreate.PerformClick()
+        CreateList("WEEKEND", "PETER BROWN", New Date(2026, 12, 24))
+        Assert.Equal(1, frm.lvwJobList.Items.Count)
         frm.Close()
         Dim objJobs As New clsShopJobs
         objJobs.Load()
@@ -97,6 +101,20 @@ Public Class ShopListTests
         Assert.Equal("5.00", frm.txtPriceEdit.Text)
         frm.btnDelArt.PerformClick()
         Assert.Equal(0, frm.lvwShopList.Items.Count)
+        AddLine(frm, "APPLE")
+        Assert.Equal(1, frm.lvwShopList.Items.Count)
+        Assert.Equal(1, m_objJobLines.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnArticleOnTwoListsLeavesTheOthersInUse()
+        Seed({"APPLE:1.25:2", "BREAD:2.10:2"}, {"MONDAY:2:12/14/2026", "WEEKEND:2:12/19/2026"}, _
+             {"MONDAY:APPLE:1:1.25:0", "WEEKEND:APPLE:1:1.25:0", "MONDAY:BREAD:1:2.1:0"})
+        Dim frm As frmData = OpenEdit("WEEKEND")
+        AddLine(frm, "APPLE")
+        frm.ShowPanel("Article")
+        frm.lbxArticles.SelectedItem = "BREAD"
+        Assert.False(frm.btnDelete.Enabled)
     End Sub
 
     <Fact>

@@ -13,6 +13,26 @@ Public Class StartTests
         objUnits.Save()
         Call New frmMain().Dispose()
         Assert.Equal(5, Widgets("tblUnits").Count)
+        IO.File.Delete("ShopBuddy.sdf")
+        IO.Directory.CreateDirectory("ShopBuddy.sdf")
+        Assert.Equal(1, Messages(Sub() Call New frmMain().Dispose()))
+    End Sub
+
+    <Fact>
+    Public Sub LoadAndSaveShowWhatFails()
+        IO.File.WriteAllBytes("ShopBuddy.sdf", {})
+        Dim objUnits As New clsWidgets("tblUnits"), objArticles As New clsArticles
+        Dim objJobs As New clsShopJobs, objLines As New clsShopJobLines
+        objUnits.AddWidget(New clsWidget With {.Widget = "LITRE"})
+        objArticles.AddArticle(New clsArticle With {.Article = "APPLE"})
+        objJobs.AddShopJob(New clsShopJob With {.ShopJob = "WEEKEND"})
+        objLines.AddJobLine(New clsShopJobLine With {.Job = "WEEKEND", .Article = "APPLE"})
+        Assert.Equal(8, Messages(Sub()
+                                     objUnits.Save() : objUnits.Load()
+                                     objArticles.Save() : objArticles.Load()
+                                     objJobs.Save() : objJobs.Load()
+                                     objLines.Save() : objLines.Load()
+                                 End Sub))
     End Sub
 
     <Fact>
