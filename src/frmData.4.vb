@@ -1102,7 +1102,7 @@ Partial Public Class frmData
         '
         Me.Label19.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
         Me.Label19.ForeColor = System.Drawing.Color.White
-        Me.Label19.Location = New System.Drawing.Point(528, 4)
+        Me.Label19.Location = New System.Drawing.Point(4, 4)
         Me.Label19.Size = New System.Drawing.Size(192, 16)
         Me.Label19.Text = "New ShopList"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.TopCenter

@@ -28,7 +28,7 @@ Partial Public Class frmData
                     lvwJobList.Items.Add(objLine)
                     objLine.SubItems.Add(m_objShoppers.Widget4ID(m_objShopJobs(intFind).ShopperID))
                     objLine.SubItems.Add(m_objShopJobs(intFind).TimeStamp)
-                    objLine.SubItems.Add(CInt(m_objShopJobs(intFind).JobIsDone))
+                    objLine.SubItems.Add(If(m_objShopJobs(intFind).JobIsDone, "1", "0"))
                 End If
             Next
             txtShopJob.Focus()
@@ -92,9 +92,8 @@ Partial Public Class frmData
 
     Private Sub m_objShopJobs_ShopJobDeleted(ByVal objShopJob As clsShopJob) Handles m_objShopJobs.ShopJobDeleted
         Try
-            ' Same precondition as line deletion: the deleted job must be the focused row in
-            ' lvwJobList. cbxShoppingSelect is left as it is.
-            lvwJobList.Items.Remove(lvwJobList.FocusedItem)
+            ' The row whose text is the deleted job's name goes. cbxShoppingSelect is left as it is.
+            lvwJobList.Items.Remove(lvwJobList.FindItemWithText(objShopJob.ShopJob, False, 0, False))
             cbxJobList.Items.Remove(objShopJob.ShopJob)
         Catch objException As Exception
         End Try
@@ -408,6 +407,10 @@ Partial Public Class frmData
             If Len(txtShopJob.Text) > 0 Then
                 objShopJob.ShopJob = txtShopJob.Text
                 objShopJob.ShopperID = m_objShoppers.ID4Widget(cbxShoppers.Text)
+                If Not IsDate(txtDateTime.Text) Then
+                    MsgBox("You need a valid Date !", vbInformation + vbOKOnly)
+                    Exit Sub
+                End If
                 objShopJob.TimeStamp = CDate(txtDateTime.Text)
                 m_objShopJobs.AddShopJob(objShopJob)
                 PopulateShopJobBox()
@@ -587,8 +590,9 @@ Partial Public Class frmData
                 End If
             Next
         Catch objException As Exception
+            MsgBox(objException.Message, MsgBoxStyle.Critical)
         End Try
-        ' Shows whatever was summed before any failure in the loop.
+        ' Shows whatever was summed before any failure in the loop, after the failure is shown.
         txtPrxTotal.Text = Format(m_dblTotalPrx, "#,##0.00")
         txtQtyTotal.Text = Format(m_dblTotalQty, "#,##0.00")
         ShowValues()

@@ -263,15 +263,18 @@ Partial Public Class frmData
             objShopJob.ShopJob = Me.txtMiniShopList.Text
             ' A shopper name that is not in the list gives ID 0.
             objShopJob.ShopperID = m_objShoppers.ID4Widget(Me.cbxMiniShoppers.Text)
-            ' txtMiniDate must hold text that CDate can read. The conversion error is not caught
-            ' here.
+            ' txtMiniDate must hold text that CDate can read; otherwise the panel stays open.
+            If Not IsDate(Me.txtMiniDate.Text) Then
+                MsgBox("You need a valid Date !", vbInformation + vbOKOnly)
+                Exit Sub
+            End If
             objShopJob.TimeStamp = CDate(Me.txtMiniDate.Text)
             m_objShopJobs.AddShopJob(objShopJob)
             m_objShopJobs.Save()
             m_objShopJobs.Load("Job")
             Me.cbxJobList.Text = Me.txtMiniShopList.Text
         End If
-        ' These fields are cleared whether or not a job was added.
+        ' These fields are cleared when a job was added or the name was left empty.
         Me.txtMiniShopList.Text = ""
         Me.txtMiniDate.Text = ""
         Me.cbxMiniShoppers.Text = ""

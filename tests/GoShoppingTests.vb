@@ -30,21 +30,23 @@ Public Class GoShoppingTests
     End Sub
 
     <Fact>
-    Public Sub DoShoppingMenuOpensTheShoppingPanel()
+    Public Sub DataMenuOpensTheShoppingPanelThenTheManager()
         Dim frm As New frmMain
         frm.Show()
         Dim frmData As frmData = CType(GetType(frmMain).GetField("m_frmData", Reflection.BindingFlags.NonPublic Or _
                                            Reflection.BindingFlags.Instance).GetValue(frm), frmData)
-        Dim flgShopping As Boolean = False
+        Dim lstShown As New List(Of String)
         Dim tmr As New Timer With {.Interval = 300}
         AddHandler tmr.Tick, Sub()
                                  tmr.Stop()
-                                 flgShopping = frmData.pnlShopping.Visible And Not frmData.pnlCreate.Visible
+                                 lstShown.Add(frmData.pnlShopping.Visible & " " & frmData.pnlCreate.Visible)
                                  frmData.Close()
                              End Sub
         tmr.Start()
         frm.mnuDataDoshop.PerformClick()
+        tmr.Start()
+        frm.mnuMainDataManager.PerformClick()
         frm.Dispose()
-        Assert.True(flgShopping)
+        Assert.Equal({"True False", "False True"}, lstShown)
     End Sub
 End Class

@@ -33,6 +33,14 @@ Public Class ShopListTests
         Assert.False(frm.btnDeleteShopper.Enabled)
         frm.lbxShoppers.SelectedItem = "LISA GREEN"
         Assert.True(frm.btnDeleteShopper.Enabled)
+        frm.ShowPanel("Create")
+        CreateList("MONDAY", "LISA GREEN", New Date(2026, 12, 14))
+        frm.txtShopJob.Text = "SUNDAY"
+        Assert.Equal(1, Messages(Sub() frm.btnAddCreate.PerformClick()))
+        frm.lvwJobList.Items(0).Focused = True
+        frm.txtShopJob.Text = "MONDAY"
+        frm.btnDeleteCreate.PerformClick()
+        Assert.Equal({"WEEKEND"}, Texts(frm.lvwJobList.Items))
     End Sub
 
     <Fact>
@@ -70,6 +78,8 @@ Public Class ShopListTests
         frm.btnMiniAddJob.PerformClick()
         Assert.True(frm.pnlMiniShopList.Visible)
         frm.txtMiniShopList.Text = "PARTY"
+        Assert.Equal(1, Messages(Sub() frm.txtMiniShopListAdd.PerformClick()))
+        Assert.True(frm.pnlMiniShopList.Visible)
         frm.cbxMiniShoppers.Text = "LISA GREEN"
         frm.txtMiniDate.Text = "2026-12-31"
         frm.txtMiniShopListAdd.PerformClick()
