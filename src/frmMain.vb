@@ -79,10 +79,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuMainDataManager_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainDataManager.Click
-        m_frmData.Component(g_objUnits, g_objTypes, g_objShops, g_objShoppers, g_objArticles, g_objShopJobs, g_objJobLines)
-        m_frmData.StartManager(True)
-        m_frmData.ShowPanel("Create")
-        m_frmData.ShowDialog()
+        btnManager_Click(sender, e)
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
