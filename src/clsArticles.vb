@@ -17,7 +17,7 @@ Public Class clsArticles
         Dim objException As Exception
 
         Try
-            SQLConnection = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            SQLConnection = New SqlCeConnection(DB_DATASOURCE)
             SQLConnection.Open()
 
             cmd = SQLConnection.CreateCommand()
@@ -102,7 +102,7 @@ Public Class clsArticles
         Dim objException As Exception
 
         Try
-            SQLConnection = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            SQLConnection = New SqlCeConnection(DB_DATASOURCE)
             SQLConnection.Open()
 
             cmd = SQLConnection.CreateCommand()

@@ -18,17 +18,17 @@ Public Class clsConfiguration
 
             ' Any existing database is removed first, so all saved jobs and lines are lost.
             ' CreateDatabase throws if the file already exists.
-            If System.IO.File.Exists("ShopBuddy.sdf") Then
-                System.IO.File.Delete("ShopBuddy.sdf")
+            If System.IO.File.Exists(DB_FILENAME) Then
+                System.IO.File.Delete(DB_FILENAME)
             End If
 
             'Create database
-            locecnEngine = New SqlCeEngine("Data Source = ShopBuddy.sdf")
+            locecnEngine = New SqlCeEngine(DB_DATASOURCE)
             locecnEngine.CreateDatabase()
 
 
             ' The connection is opened only after the new file exists.
-            cnn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cnn = New SqlCeConnection(DB_DATASOURCE)
             cnn.Open()
 
 

@@ -27,7 +27,7 @@ Public Class clsShopJobLines
         Dim cnn As New SqlCeConnection
         Try
 
-            cnn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cnn = New SqlCeConnection(DB_DATASOURCE)
             cnn.Open()
 
             cmdGetData = cnn.CreateCommand
@@ -132,7 +132,7 @@ Public Class clsShopJobLines
         Dim cnn As New SqlCeConnection
         Try
 
-            cnn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cnn = New SqlCeConnection(DB_DATASOURCE)
             cnn.Open()
 
             cmdSetData = cnn.CreateCommand    'Create the command object

@@ -24,7 +24,7 @@ Public Class clsShopJobs
         Dim objItem As clsShopJob
 
         Try
-            cn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cn = New SqlCeConnection(DB_DATASOURCE)
             cn.Open()
             cm = cn.CreateCommand
             Me.Clear()
@@ -77,7 +77,7 @@ Public Class clsShopJobs
         Dim cm As SqlCeCommand
 
         Try
-            cn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cn = New SqlCeConnection(DB_DATASOURCE)
             cn.Open()
             cm = cn.CreateCommand
             For nIndex = 0 To Me.Count - 1

@@ -24,7 +24,7 @@ Public Class clsWidgets
         Dim objItem As clsWidget
 
         Try
-            cn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cn = New SqlCeConnection(DB_DATASOURCE)
             cn.Open()
             cm = cn.CreateCommand
             ' The list is cleared before reading, so a failed read leaves it empty or partly
@@ -69,7 +69,7 @@ Public Class clsWidgets
         Dim cm As SqlCeCommand
 
         Try
-            cn = New SqlCeConnection("Data Source = ShopBuddy.sdf")
+            cn = New SqlCeConnection(DB_DATASOURCE)
             cn.Open()
             cm = cn.CreateCommand
             For nIndex = 0 To Me.Count - 1

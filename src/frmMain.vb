@@ -13,7 +13,7 @@ Public Class frmMain
 
             ' Tables are created only when the database file is absent; an existing file is taken
             ' to already hold them.
-            If Not System.IO.File.Exists("ShopBuddy.sdf") Then
+            If Not System.IO.File.Exists(DB_FILENAME) Then
                 g_objConfiguration.CreateTables()
             End If
         Catch ex As Exception

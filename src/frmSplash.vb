@@ -9,9 +9,9 @@ Private Sub frmSplash_Load(ByVal sender As System.Object, ByVal e As System.Even
 
         ShowSplashPanel("Splash")
 
-        ' 3000 ms means the splash image stays for three seconds before the Tick handler closes
-        ' the form.
-        tmrSplash.Interval = 3000
+        ' SPLASH_INTERVAL is in milliseconds: the splash image stays that long before the Tick
+        ' handler closes the form.
+        tmrSplash.Interval = SPLASH_INTERVAL
         tmrSplash.Enabled = True
 
     End Sub
