@@ -84,8 +84,8 @@ Partial Public Class frmData
         Me.lvwJobList = New System.Windows.Forms.ListView
         Me.itmJob = New System.Windows.Forms.ColumnHeader
         Me.itmShopper = New System.Windows.Forms.ColumnHeader
-        Me.itDate = New System.Windows.Forms.ColumnHeader
-        Me.ColH1 = New System.Windows.Forms.ColumnHeader
+        Me.itmDate = New System.Windows.Forms.ColumnHeader
+        Me.itmDone = New System.Windows.Forms.ColumnHeader
         Me.txtDateTime = New System.Windows.Forms.TextBox
         Me.btnMiniJobShopper = New System.Windows.Forms.Button
         Me.pnlShopping = New System.Windows.Forms.Panel
@@ -118,7 +118,7 @@ Partial Public Class frmData
         Me.Label16 = New System.Windows.Forms.Label
         Me.pnlMiniType = New System.Windows.Forms.Panel
         Me.btnMiniTypeCancel = New System.Windows.Forms.Button
-        Me.txtMiniTypeAdd = New System.Windows.Forms.Button
+        Me.btnMiniTypeAdd = New System.Windows.Forms.Button
         Me.txtMiniType = New System.Windows.Forms.TextBox
         Me.Label17 = New System.Windows.Forms.Label
         Me.pnlMiniShopper = New System.Windows.Forms.Panel
@@ -130,7 +130,7 @@ Partial Public Class frmData
         Me.btnMiniShopListShopper = New System.Windows.Forms.Button
         Me.cbxMiniShoppers = New System.Windows.Forms.ComboBox
         Me.btnMiniShopListCancel = New System.Windows.Forms.Button
-        Me.txtMiniShopListAdd = New System.Windows.Forms.Button
+        Me.btnMiniShopListAdd = New System.Windows.Forms.Button
         Me.txtMiniDate = New System.Windows.Forms.TextBox
         Me.txtMiniShopList = New System.Windows.Forms.TextBox
         Me.Label19 = New System.Windows.Forms.Label
@@ -723,8 +723,8 @@ Partial Public Class frmData
         '
         Me.lvwJobList.Columns.Add(Me.itmJob)
         Me.lvwJobList.Columns.Add(Me.itmShopper)
-        Me.lvwJobList.Columns.Add(Me.itDate)
-        Me.lvwJobList.Columns.Add(Me.ColH1)
+        Me.lvwJobList.Columns.Add(Me.itmDate)
+        Me.lvwJobList.Columns.Add(Me.itmDone)
         Me.lvwJobList.FullRowSelect = True
         Me.lvwJobList.Location = New System.Drawing.Point(4, 100)
         Me.lvwJobList.Size = New System.Drawing.Size(232, 120)
@@ -740,15 +740,15 @@ Partial Public Class frmData
         Me.itmShopper.Text = "Shopper"
         Me.itmShopper.Width = 90
         '
-        'itDate
+        'itmDate
         '
-        Me.itDate.Text = "Date"
-        Me.itDate.Width = 60
+        Me.itmDate.Text = "Date"
+        Me.itmDate.Width = 60
         '
-        'ColH1
+        'itmDone
         '
-        Me.ColH1.Text = "Done"
-        Me.ColH1.Width = 60
+        Me.itmDone.Text = "Done"
+        Me.itmDone.Width = 60
         '
         'txtDateTime
         '
@@ -979,7 +979,7 @@ Partial Public Class frmData
         '
         Me.pnlMiniType.BackColor = System.Drawing.Color.PaleTurquoise
         Me.pnlMiniType.Controls.Add(Me.btnMiniTypeCancel)
-        Me.pnlMiniType.Controls.Add(Me.txtMiniTypeAdd)
+        Me.pnlMiniType.Controls.Add(Me.btnMiniTypeAdd)
         Me.pnlMiniType.Controls.Add(Me.txtMiniType)
         Me.pnlMiniType.Controls.Add(Me.Label17)
         Me.pnlMiniType.Location = New System.Drawing.Point(28, 628)
@@ -991,11 +991,11 @@ Partial Public Class frmData
         Me.btnMiniTypeCancel.Size = New System.Drawing.Size(60, 20)
         Me.btnMiniTypeCancel.Text = "Cancel"
         '
-        'txtMiniTypeAdd
+        'btnMiniTypeAdd
         '
-        Me.txtMiniTypeAdd.Location = New System.Drawing.Point(36, 52)
-        Me.txtMiniTypeAdd.Size = New System.Drawing.Size(60, 20)
-        Me.txtMiniTypeAdd.Text = "Add"
+        Me.btnMiniTypeAdd.Location = New System.Drawing.Point(36, 52)
+        Me.btnMiniTypeAdd.Size = New System.Drawing.Size(60, 20)
+        Me.btnMiniTypeAdd.Text = "Add"
         '
         'txtMiniType
         '
@@ -1055,7 +1055,7 @@ Partial Public Class frmData
         Me.pnlMiniShopList.Controls.Add(Me.btnMiniShopListShopper)
         Me.pnlMiniShopList.Controls.Add(Me.cbxMiniShoppers)
         Me.pnlMiniShopList.Controls.Add(Me.btnMiniShopListCancel)
-        Me.pnlMiniShopList.Controls.Add(Me.txtMiniShopListAdd)
+        Me.pnlMiniShopList.Controls.Add(Me.btnMiniShopListAdd)
         Me.pnlMiniShopList.Controls.Add(Me.txtMiniDate)
         Me.pnlMiniShopList.Controls.Add(Me.txtMiniShopList)
         Me.pnlMiniShopList.Controls.Add(Me.Label19)
@@ -1080,11 +1080,11 @@ Partial Public Class frmData
         Me.btnMiniShopListCancel.Size = New System.Drawing.Size(60, 20)
         Me.btnMiniShopListCancel.Text = "Cancel"
         '
-        'txtMiniShopListAdd
+        'btnMiniShopListAdd
         '
-        Me.txtMiniShopListAdd.Location = New System.Drawing.Point(38, 96)
-        Me.txtMiniShopListAdd.Size = New System.Drawing.Size(60, 20)
-        Me.txtMiniShopListAdd.Text = "Add"
+        Me.btnMiniShopListAdd.Location = New System.Drawing.Point(38, 96)
+        Me.btnMiniShopListAdd.Size = New System.Drawing.Size(60, 20)
+        Me.btnMiniShopListAdd.Text = "Add"
         '
         'txtMiniDate
         '

@@ -126,7 +126,7 @@ Partial Public Class frmData
 
     End Sub
 
-    Private Sub txtMiniTypeAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMiniTypeAdd.Click
+    Private Sub btnMiniTypeAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiniTypeAdd.Click
         Dim objType As New clsWidget
 
         If Len(Me.txtMiniType.Text) > 0 Then
@@ -256,7 +256,7 @@ Partial Public Class frmData
         UpdateShoppingLists()
     End Sub
 
-    Private Sub txtMiniShopListAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMiniShopListAdd.Click
+    Private Sub btnMiniShopListAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMiniShopListAdd.Click
         Dim objShopJob As New clsShopJob
 
         If Len(Me.txtMiniShopList.Text) > 0 Then

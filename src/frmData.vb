@@ -115,22 +115,18 @@ Partial Public Class frmData
     Friend WithEvents lvwJobList As System.Windows.Forms.ListView
     Friend WithEvents itmJob As System.Windows.Forms.ColumnHeader
     Friend WithEvents itmShopper As System.Windows.Forms.ColumnHeader
-    Friend WithEvents itDate As System.Windows.Forms.ColumnHeader
+    Friend WithEvents itmDate As System.Windows.Forms.ColumnHeader
     Friend WithEvents txtDateTime As System.Windows.Forms.TextBox
     Friend WithEvents btnDelArt As System.Windows.Forms.Button
     Friend WithEvents btnAddArt As System.Windows.Forms.Button
-    Friend WithEvents ColH1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents itmDone As System.Windows.Forms.ColumnHeader
     Friend WithEvents colDone2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents colDone As System.Windows.Forms.ColumnHeader
     Friend WithEvents colShop2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents btnMiniShopListShopper As System.Windows.Forms.Button
     Friend WithEvents pnlMiniShopList As System.Windows.Forms.Panel
     Friend WithEvents cbxMiniShoppers As System.Windows.Forms.ComboBox
-    ''' <summary>
-    ''' Despite its txt prefix, this field is a Button. The same is true of txtMiniTypeAdd. Go by
-    ''' the declared type, not the prefix.
-    ''' </summary>
-    Friend WithEvents txtMiniShopListAdd As System.Windows.Forms.Button
+    Friend WithEvents btnMiniShopListAdd As System.Windows.Forms.Button
     Friend WithEvents btnMiniShopListCancel As System.Windows.Forms.Button
     Friend WithEvents txtMiniShopList As System.Windows.Forms.TextBox
     Friend WithEvents txtMiniDate As System.Windows.Forms.TextBox
@@ -146,7 +142,7 @@ Partial Public Class frmData
     Friend WithEvents btnMiniShopperAdd As System.Windows.Forms.Button
     Friend WithEvents btnMiniShopperCancel As System.Windows.Forms.Button
     Friend WithEvents txtMiniType As System.Windows.Forms.TextBox
-    Friend WithEvents txtMiniTypeAdd As System.Windows.Forms.Button
+    Friend WithEvents btnMiniTypeAdd As System.Windows.Forms.Button
     Friend WithEvents btnMiniTypeCancel As System.Windows.Forms.Button
     Friend WithEvents txtMiniStore As System.Windows.Forms.TextBox
     Friend WithEvents btnMiniStoreAdd As System.Windows.Forms.Button

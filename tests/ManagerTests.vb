@@ -43,7 +43,7 @@ Public Class ManagerTests
         frm.btnMiniArtType.PerformClick()
         Assert.True(frm.pnlMiniType.Visible)
         frm.txtMiniType.Text = "DAIRY"
-        frm.txtMiniTypeAdd.PerformClick()
+        frm.btnMiniTypeAdd.PerformClick()
         Assert.False(frm.pnlMiniType.Visible)
         Assert.Equal("DAIRY", frm.cbxType.Text)
         Assert.NotEqual(0L, Widgets("tblTypes").ID4Widget("DAIRY"))

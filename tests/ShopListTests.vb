@@ -78,11 +78,11 @@ Public Class ShopListTests
         frm.btnMiniAddJob.PerformClick()
         Assert.True(frm.pnlMiniShopList.Visible)
         frm.txtMiniShopList.Text = "PARTY"
-        Assert.Equal(1, Messages(Sub() frm.txtMiniShopListAdd.PerformClick()))
+        Assert.Equal(1, Messages(Sub() frm.btnMiniShopListAdd.PerformClick()))
         Assert.True(frm.pnlMiniShopList.Visible)
         frm.cbxMiniShoppers.Text = "LISA GREEN"
         frm.txtMiniDate.Text = "2026-12-31"
-        frm.txtMiniShopListAdd.PerformClick()
+        frm.btnMiniShopListAdd.PerformClick()
         Assert.False(frm.pnlMiniShopList.Visible)
         Assert.Equal("PARTY", frm.cbxJobList.Text)
         Dim objJobs As New clsShopJobs
