@@ -157,7 +157,7 @@ Partial Public Class frmData
             ' evaluates both sides either way.
             If Len(txtArticle.Text) > 0 And IsNumeric(txtPrice.Text) Then
                 objArticle.Article = txtArticle.Text
-                objArticle.Price = 0 + CDbl(txtPrice.Text)
+                objArticle.Price = CDbl(txtPrice.Text)
                 ' ID4Widget turns the chosen name into the ID that is stored on the article.
                 objArticle.ShopID = m_objShops.ID4Widget(cbxShop.Text)
                 objArticle.TypeID = m_objTypes.ID4Widget(cbxType.Text)
@@ -227,7 +227,7 @@ Partial Public Class frmData
             ' as typed.
             If Len(txtPrice.Text) Then
                 ' For example, "3.456" becomes "3.46" and "1234" becomes "1,234.00".
-                txtPrice.Text = Format(0 + CDbl(txtPrice.Text), "#,##0.00")
+                txtPrice.Text = Format(CDbl(txtPrice.Text), "#,##0.00")
             Else
                 ' An empty price is shown as "0.00" rather than left blank.
                 txtPrice.Text = Format(0.0, "#,##0.00")

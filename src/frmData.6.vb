@@ -57,9 +57,8 @@ Partial Public Class frmData
         Try
             objLine = New ListViewItem(objJobLine.Article)
             lvwShopList.Items.Add(objLine)
-            ' Adding 0.0# makes the value a Double before it is formatted with two decimals.
-            objLine.SubItems.Add(Format(0.0# + objJobLine.Quantity, "#,##0.00"))
-            objLine.SubItems.Add(Format(0.0# + objJobLine.Price, "#,##0.00"))
+            objLine.SubItems.Add(Format(objJobLine.Quantity, "#,##0.00"))
+            objLine.SubItems.Add(Format(objJobLine.Price, "#,##0.00"))
             objLine.SubItems.Add(m_objShops.Widget4ID(m_objArticles.Object4Article(objJobLine.Article).ShopID))
             ' A newly added line always starts as not done.
             objLine.SubItems.Add("0")
@@ -195,8 +194,8 @@ Partial Public Class frmData
     End Sub
 
     Private Sub ShowValues()
-        txtPRX.Text = Format(0.0# + m_dblPRX, "#,##0.00")
-        txtQTY.Text = Format(0.0# + m_dblQTY, "#,##0.00")
+        txtPRX.Text = Format(m_dblPRX, "#,##0.00")
+        txtQTY.Text = Format(m_dblQTY, "#,##0.00")
     End Sub
 
     ''' <summary>
@@ -438,8 +437,8 @@ Partial Public Class frmData
                 If cbxJobList.Text = m_objJobLines(intFind).Job And Not m_objJobLines(intFind).IsDeleted Then
                     objLine = New ListViewItem(m_objJobLines(intFind).Article)
                     lvwShopList.Items.Add(objLine)
-                    objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Quantity, "#,##0.00"))
-                    objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Price, "#,##0.00"))
+                    objLine.SubItems.Add(Format(m_objJobLines(intFind).Quantity, "#,##0.00"))
+                    objLine.SubItems.Add(Format(m_objJobLines(intFind).Price, "#,##0.00"))
                     objLine.SubItems.Add(m_objShops.Widget4ID(m_objArticles.Object4Article(m_objJobLines(intFind).Article).ShopID))
                     If m_objJobLines(intFind).IsDone Then
                         objLine.SubItems.Add("1")
@@ -469,8 +468,8 @@ Partial Public Class frmData
             If lvwShopList.Items.Count > 0 Then
                 ' Reads back the already formatted list text, so CDbl has to accept the group
                 ' separators that "#,##0.00" writes.
-                txtQtyEdit.Text = Format(0.0# + CDbl(lvwShopList.FocusedItem.SubItems(1).Text), "#,##0.00")
-                txtPriceEdit.Text = Format(0.0# + CDbl(lvwShopList.FocusedItem.SubItems(2).Text), "#,##0.00")
+                txtQtyEdit.Text = Format(CDbl(lvwShopList.FocusedItem.SubItems(1).Text), "#,##0.00")
+                txtPriceEdit.Text = Format(CDbl(lvwShopList.FocusedItem.SubItems(2).Text), "#,##0.00")
             End If
         Catch objException As Exception
         End Try
@@ -495,7 +494,7 @@ Partial Public Class frmData
                             txtPriceEdit.Text = Format((m_objJobLines(intFind).Quantity * m_objArticles(m_objJobLines(intFind).Article)), "#,##0.00")
                             ' Price is read back from the formatted text, so the stored price is
                             ' the one rounded to two decimals.
-                            m_objJobLines(intFind).Price = 0.0# + CDbl(txtPriceEdit.Text)
+                            m_objJobLines(intFind).Price = CDbl(txtPriceEdit.Text)
                             lvwShopList.FocusedItem.SubItems(1).Text = txtQtyEdit.Text
                             lvwShopList.FocusedItem.SubItems(2).Text = txtPriceEdit.Text
                         End If
@@ -517,7 +516,7 @@ Partial Public Class frmData
                         m_objJobLines(intFind).Quantity += 1.0#
                         txtQtyEdit.Text = Format(m_objJobLines(intFind).Quantity, "#,##0.00")
                         txtPriceEdit.Text = Format((m_objJobLines(intFind).Quantity * m_objArticles(m_objJobLines(intFind).Article)), "#,##0.00")
-                        m_objJobLines(intFind).Price = 0.0# + CDbl(txtPriceEdit.Text)
+                        m_objJobLines(intFind).Price = CDbl(txtPriceEdit.Text)
                         lvwShopList.FocusedItem.SubItems(1).Text = txtQtyEdit.Text
                         lvwShopList.FocusedItem.SubItems(2).Text = txtPriceEdit.Text
                         Exit For
@@ -539,7 +538,7 @@ Partial Public Class frmData
                         m_objJobLines(intFind).Quantity = CDbl(txtQtyEdit.Text)
                         txtQtyEdit.Text = Format(m_objJobLines(intFind).Quantity, "#,##0.00")
                         txtPriceEdit.Text = Format((m_objJobLines(intFind).Quantity * m_objArticles(m_objJobLines(intFind).Article)), "#,##0.00")
-                        m_objJobLines(intFind).Price = 0.0# + CDbl(txtPriceEdit.Text)
+                        m_objJobLines(intFind).Price = CDbl(txtPriceEdit.Text)
                         lvwShopList.FocusedItem.SubItems(1).Text = txtQtyEdit.Text
                         lvwShopList.FocusedItem.SubItems(2).Text = txtPriceEdit.Text
                         Exit For
@@ -571,8 +570,8 @@ Partial Public Class frmData
             For intFind = 0 To m_objJobLines.Count - 1
                 If cbxShoppingSelect.Text = m_objJobLines(intFind).Job And Not m_objJobLines(intFind).IsDeleted Then
                     objLine = New ListViewItem(m_objJobLines(intFind).Article)
-                    objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Quantity, "#,##0.00"))
-                    objLine.SubItems.Add(Format(0.0# + m_objJobLines(intFind).Price, "#,##0.00"))
+                    objLine.SubItems.Add(Format(m_objJobLines(intFind).Quantity, "#,##0.00"))
+                    objLine.SubItems.Add(Format(m_objJobLines(intFind).Price, "#,##0.00"))
                     objLine.SubItems.Add(m_objShops.Widget4ID(m_objArticles.Object4Article(m_objJobLines(intFind).Article).ShopID))
                     If m_objJobLines(intFind).IsDone Then
                         objLine.SubItems.Add("1")

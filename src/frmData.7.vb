@@ -17,10 +17,9 @@ Partial Public Class frmData
                     And m_objJobLines.Item(nIndex).IsDeleted = False Then
                     objLine = New ListViewItem(m_objJobLines.Item(nIndex).Article)
                     lvwShopList.Items.Add(objLine)
-                    ' Adding 0.0 makes the value numeric before formatting, so 1234.5 shows as
-                    ' "1,234.50" and 2 shows as "2.00".
-                    objLine.SubItems.Add(Format(0.0 + m_objJobLines.Item(nIndex).Quantity, "#,##0.00"))
-                    objLine.SubItems.Add(Format(0.0 + m_objJobLines.Item(nIndex).Price, "#,##0.00"))
+                    ' Two decimals with group separators: 1234.5 shows as "1,234.50" and 2 as "2.00".
+                    objLine.SubItems.Add(Format(m_objJobLines.Item(nIndex).Quantity, "#,##0.00"))
+                    objLine.SubItems.Add(Format(m_objJobLines.Item(nIndex).Price, "#,##0.00"))
                     ' The store column shows the name of the article's shop, found through its
                     ' ShopID.
                     objLine.SubItems.Add(m_objShops.Widget4ID(m_objArticles.Object4Article(m_objJobLines.Item(nIndex).Article).ShopID))
@@ -338,7 +337,7 @@ Partial Public Class frmData
             objLine.Job = Me.cbxJobList.Text
             objLine.Quantity = 1
             ' As with the quantity arrows, the stored price is the one rounded to two decimals.
-            objLine.Price = 0.0# + CDbl(Format(m_objArticles(objLine.Article), "#,##0.00"))
+            objLine.Price = CDbl(Format(m_objArticles(objLine.Article), "#,##0.00"))
 
             m_objJobLines.AddJobLine(objLine)
             ' An article on a list can no longer be deleted.
