@@ -14,7 +14,7 @@ Public Class clsConfiguration
         Dim cnn As New SqlCeConnection
         Try
 
-            Dim locecnEngine As SqlCeEngine
+            Dim objEngine As SqlCeEngine
 
             ' Any existing database is removed first, so all saved jobs and lines are lost.
             ' CreateDatabase throws if the file already exists.
@@ -23,8 +23,8 @@ Public Class clsConfiguration
             End If
 
             'Create database
-            locecnEngine = New SqlCeEngine(DB_DATASOURCE)
-            locecnEngine.CreateDatabase()
+            objEngine = New SqlCeEngine(DB_DATASOURCE)
+            objEngine.CreateDatabase()
 
 
             ' The connection is opened only after the new file exists.

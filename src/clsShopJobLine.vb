@@ -15,7 +15,7 @@ Public Class clsShopJobLine
     Private m_flgNew As Boolean
 
     Private m_lngID As Long
-    Private m_strJobID As String
+    Private m_strJob As String
     Private m_strArticle As String
     Private m_dblPrice2Buy As Double
     Private m_dblQty As Double
@@ -47,10 +47,10 @@ Public Class clsShopJobLine
 
     Public Property Job() As String
         Get
-            Return m_strJobID
+            Return m_strJob
         End Get
         Set(ByVal Value As String)
-            m_strJobID = Value
+            m_strJob = Value
             m_flgDirty = True
         End Set
 
