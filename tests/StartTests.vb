@@ -3,7 +3,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub FirstStartMakesTheDatabaseAndASecondKeepsIt()
-        IO.File.Delete("ShopBuddy.sdf")
+        IO.File.Delete(DB_FILENAME)
         Call New frmMain().Dispose()
         Dim objUnits As clsWidgets = Widgets("tblUnits")
         Assert.Equal(4, objUnits.Count)
@@ -13,14 +13,14 @@ Public Class StartTests
         objUnits.Save()
         Call New frmMain().Dispose()
         Assert.Equal(5, Widgets("tblUnits").Count)
-        IO.File.Delete("ShopBuddy.sdf")
-        IO.Directory.CreateDirectory("ShopBuddy.sdf")
+        IO.File.Delete(DB_FILENAME)
+        IO.Directory.CreateDirectory(DB_FILENAME)
         Assert.Equal(1, Messages(Sub() Call New frmMain().Dispose()))
     End Sub
 
     <Fact>
     Public Sub LoadAndSaveShowWhatFails()
-        IO.File.WriteAllBytes("ShopBuddy.sdf", {})
+        IO.File.WriteAllBytes(DB_FILENAME, {})
         Dim objUnits As New clsWidgets("tblUnits"), objArticles As New clsArticles
         Dim objJobs As New clsShopJobs, objLines As New clsShopJobLines
         objUnits.AddWidget(New clsWidget With {.Widget = "LITRE"})
